@@ -329,7 +329,7 @@ Partial Public Class DownloadManagerForm
     End Sub
 
 
-    Private Sub MenuItem10_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem10_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
         ' The left soft key caption doubles as the screen state: "Back" on favorites, "Main Menu"
         ' on the about panel, "Exit" on the main screen. These strings must match those set in
         ' ShowFavoritesPanel, MenuItem8_Click1 and ShowMainMenuPanel.
@@ -551,7 +551,7 @@ Partial Public Class DownloadManagerForm
     ''' names can be appended directly.
     ''' </summary>
     Private Sub sayilariedir()
-        izinal = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase)
+        izinal = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
         sayi = Mid(izinal, 1, Len(izinal)) + "\"
     End Sub
     Private Sub PButon()
