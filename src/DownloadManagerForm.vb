@@ -108,7 +108,7 @@ Partial Public Class DownloadManagerForm
     End Sub
 
 
-    Private Sub MenuItem2_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem2_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
         fadres = Nothing
         yenilog = Nothing
         DirectoryComboBox.Visible = False
@@ -252,8 +252,8 @@ Partial Public Class DownloadManagerForm
 
     End Sub
 
-    Private Sub MenuItem15_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    Private Sub MenuItem15_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
+        fadres = Nothing
         ValidateAddress()
         If fadres = "" Then
             MsgBox(" Please type again..", MsgBoxStyle.OkOnly, "DManagerSP")
@@ -286,6 +286,7 @@ Partial Public Class DownloadManagerForm
                     ' ContentLength is -1 when the server gives no size, which the rounding below
                     ' shows as 0 kb. 10240 bytes shows as 10.
                     boyut = Yanit.ContentLength
+                    Yanit.Close()
                     If boyut > 10000 Then
                         kbdeger = boyut / 1024
                     Else
