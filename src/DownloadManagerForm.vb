@@ -813,7 +813,7 @@ Partial Public Class DownloadManagerForm
 
 #End Region
 
-    Private Sub MenuItem2_Click2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem2_Click2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox3.CheckStateChanged
         Dim secilidosya As Integer
         secilidosya = fliste.SelectedIndex
         If CheckBox3.Checked = True Then
@@ -850,7 +850,7 @@ Partial Public Class DownloadManagerForm
 
     End Sub
 
-    Private Sub MenuItem1_Click2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem1_Click2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckStateChanged
         Dim secilidosya As Integer
         secilidosya = fliste.SelectedIndex
         Dim secilensıra As String
@@ -889,7 +889,7 @@ Partial Public Class DownloadManagerForm
 
     End Sub
 
-    Private Sub MenuItem16_Click3(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem16_Click3(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckStateChanged
 
         If CheckBox4.Checked = True Then
             Dim adres As String
@@ -1050,7 +1050,7 @@ Partial Public Class DownloadManagerForm
 
     End Sub
 
-    Private Sub MenuItem3_Click2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem3_Click2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
         sayifavoku()
         ShowFavoritesPanel()
     End Sub
