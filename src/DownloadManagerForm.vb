@@ -346,6 +346,7 @@ Partial Public Class DownloadManagerForm
                 Panel1.Enabled = False
                 MenuItem2.Enabled = True
                 MenuItem1.Text = "Exit"
+                TurnMenu = 0
                 TextBox1.Focus()
                 Exit Select
             Case "Exit"
@@ -369,7 +370,7 @@ Partial Public Class DownloadManagerForm
     End Sub
 
 
-    Private Sub MenuItem8_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem8_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem21.Click
         TextBox1.Visible = False
         Panel1.Visible = True
         MenuItem1.Text = "Main Menu"
@@ -494,19 +495,19 @@ Partial Public Class DownloadManagerForm
     End Sub
 
 
-    Private Sub MenuItem8_Click2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem8_Click2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
         TextBox1.BackColor = Color.WhiteSmoke
         TextBox1.SelectionLength = 0
         ' With nothing selected, SelectedText inserts at the caret.
         TextBox1.SelectedText = "/"
     End Sub
 
-    Private Sub MenuItem19_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem19_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
         MsgBox("A simple download manager for smartphone." + Chr(13) + "You can download any type of file from internet sources that support http protocol." + "Recommended max download size 5mb " + ".You can use typing asistance to type special characters " + ".In properties section you can choose where to download files and can keep track of downloads with a log file." + "You can store up to 9 favorite adresses " & "in Favorites Menu." & Chr(13) & "This is the end my friend,waiting for the summer rain..")
     End Sub
 
 
-    Private Sub MenuItem9_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem9_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
         TextBox1.BackColor = Color.WhiteSmoke
         TextBox1.SelectionLength = 0
         TextBox1.SelectedText = "@"
@@ -535,13 +536,13 @@ Partial Public Class DownloadManagerForm
     End Sub
 
 
-    Private Sub MenuItem11_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem11_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
         TextBox1.BackColor = Color.WhiteSmoke
         TextBox1.Text = "http://www."
     End Sub
 
 
-    Private Sub MenuItem12_Click2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem12_Click2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
         TextBox1.BackColor = Color.WhiteSmoke
         TextBox1.Text = "http://"
     End Sub
