@@ -15,7 +15,7 @@ Public Class DownloadTests
             Assert.Contains("would be saved as " + AppFolder + "sample.bin", answers.Texts(0))
             Assert.Contains("( 50 ) kb", answers.Texts(1))
             Assert.Equal(body, IO.File.ReadAllBytes(saved))
-            Assert.Contains(answers.Texts(1), IO.File.ReadAllText(log).Replace(vbCrLf, vbCr).Replace(vbLf, vbCr))
+            Assert.Contains(answers.Texts(1), IO.File.ReadAllText(log))
         End Using
     End Sub
 

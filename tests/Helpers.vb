@@ -42,6 +42,7 @@ Friend Module Running
         Started.Show()
     End Function
 
+    ' A file in the program's folder, removed so that the test starts without it.
     Public Function InFolder(name As String) As String
         InFolder = IO.Path.Combine(Folder, name)
         IO.File.Delete(InFolder)
