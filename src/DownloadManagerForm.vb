@@ -7,7 +7,7 @@ Partial Public Class DownloadManagerForm
     'key cons
     Private Const VK_LEFT As Integer = &H25
     Private Const VK_RETURN As Integer = &HD   'enter
-    Private Const VK_TAB As Integer = &H12
+    Private Const VK_TAB As Integer = &H9
     Private Const VK_KEY_C As Integer = &H43
     Private Const VK_KEY_D As Integer = &H44
     Private Const VK_KEY_I As Integer = &H49
@@ -206,11 +206,15 @@ Partial Public Class DownloadManagerForm
                         End If
                     Loop
                 Catch ex As IO.IOException
+                    If Dosya IsNot Nothing Then Dosya.Close()
+                    If Stre IsNot Nothing Then Stre.Close()
                     TextBox1.Visible = True
                     MessageBox.Show("Error occured,make sure you're connected..", Me.Text)
                     HideDownloadPanel()
                     Exit Sub
                 Catch ex As Exception
+                    If Dosya IsNot Nothing Then Dosya.Close()
+                    If Stre IsNot Nothing Then Stre.Close()
                     TextBox1.Visible = True
                     MessageBox.Show("Error occured,make sure you're connected..", Me.Text)
                     HideDownloadPanel()
@@ -404,7 +408,7 @@ Partial Public Class DownloadManagerForm
 
         While mylen > 2
             mylen -= 1
-            ekstra = Mid(TextBox1.Text, mylen, 1)
+            ekstra = Mid(TextBox1.Text, mylen + 1, 1)
             If ekstra = "*" Or ekstra = "?" Or ekstra = "`" Then
                 MsgBox("Adress has invalid character", MsgBoxStyle.ApplicationModal + MsgBoxStyle.Critical, "DManagerSP")
                 Exit Sub
@@ -956,11 +960,13 @@ Partial Public Class DownloadManagerForm
 
                         MsgBox(DosyaYol + favlistetitle + Chr(13) & "is updated succesfully..")
                     Catch busted As IO.IOException
+                        If StreamWriter IsNot Nothing Then StreamWriter.Close()
                         MessageBox.Show("Error occured while writing to favorites file..", Me.Text)
                         ShowMainMenuPanel()
                         Exit Sub
 
                     Catch busted As Exception
+                        If StreamWriter IsNot Nothing Then StreamWriter.Close()
                         MessageBox.Show("Error occured while writing to favorites file.", Me.Text)
                         ShowMainMenuPanel()
                         Exit Sub
@@ -1002,11 +1008,13 @@ Partial Public Class DownloadManagerForm
                 MsgBox("Empty favorite list created...")
                 fliste.SelectedIndex = 0
             Catch busted As IO.IOException
+                If FileWriter IsNot Nothing Then FileWriter.Close()
                 MessageBox.Show("Error occured while writing to favorites file.", Me.Text)
                 ShowMainMenuPanel()
                 Exit Sub
 
             Catch busted As Exception
+                If FileWriter IsNot Nothing Then FileWriter.Close()
                 MessageBox.Show("Error occured while writing to favorites file.", Me.Text)
                 ShowMainMenuPanel()
                 Exit Sub
@@ -1030,6 +1038,7 @@ Partial Public Class DownloadManagerForm
             Next
 
         Catch busted As Exception
+            If File IsNot Nothing Then File.Close()
             MessageBox.Show("Error occured..", Me.Text)
             ShowMainMenuPanel()
             Exit Sub

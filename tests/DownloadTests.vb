@@ -56,6 +56,39 @@ Public Class DownloadTests
         End Using
     End Sub
 
+    ' A download cut off midway must let go of the file, so that the next try can write it.
+    <Fact>
+    Public Sub ReleasesTheFileWhenTheConnectionBreaks()
+        Dim body = Bytes(300000)
+        Dim saved = InFolder("cut.bin")
+        Dim broken As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        broken.Start()
+        Threading.Tasks.Task.Run(
+            Sub()
+                Using client = broken.AcceptSocket()
+                    client.Receive(New Byte(4095) {})
+                    client.Send(Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: 600000" & vbCrLf & vbCrLf))
+                    client.Send(body)
+                    Threading.Thread.Sleep(500)
+                    client.LingerState = New Net.Sockets.LingerOption(True, 0) ' a reset, not a plain end
+                End Using
+            End Sub)
+        Using server As New FileServer, form = Started(), answers As New Dialogs(DialogResult.Yes)
+            form.TextBox1.Text = "http://localhost:" & CType(broken.LocalEndpoint, Net.IPEndPoint).Port & "/cut.bin"
+            form.MenuItem3.PerformClick()
+            Assert.Equal("Error occured,make sure you're connected..", answers.Texts(1))
+            answers.Texts.Clear()
+            answers.Replies.Enqueue(DialogResult.Yes)
+            answers.Replies.Enqueue(DialogResult.Yes)
+            server.Files("/cut.bin") = body
+            form.TextBox1.Text = server.Address + "cut.bin"
+            form.MenuItem3.PerformClick()
+            Assert.Equal("Fuile exists ,overwrite  ?", answers.Texts(1))
+            Assert.Equal(body, IO.File.ReadAllBytes(saved))
+        End Using
+        broken.Stop()
+    End Sub
+
     <Fact>
     Public Sub LeavesAnExistingFileWhenOverwriteIsDeclined()
         Dim saved = InFolder("kept.bin")
