@@ -558,7 +558,7 @@ Partial Public Class DownloadManagerForm
     ''' </summary>
     Private Sub sayilariedir()
         izinal = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
-        sayi = Mid(izinal, 1, Len(izinal)) + "\"
+        sayi = izinal + "\"
     End Sub
     Private Sub PButon()
 
@@ -591,7 +591,7 @@ Partial Public Class DownloadManagerForm
 
             Else
                 Dim LogOut As New IO.FileStream(kayit, IO.FileMode.Create, IO.FileAccess.Write)
-                Dim StreWr As New IO.StreamWriter(CType(LogOut, IO.Stream))
+                Dim StreWr As New IO.StreamWriter(LogOut)
                 ' On a newly created file the end is position 0, so the header starts the file.
                 StreWr.BaseStream.Seek(0, IO.SeekOrigin.End)
                 StreWr.WriteLine("Log file created..  " & DateTime.Now)
@@ -645,7 +645,7 @@ Partial Public Class DownloadManagerForm
         Try
             ' Where coredll.dll cannot be loaded this call throws and the application exits.
             ' Form1_Load plays a sound, so that happens at start-up.
-            PlaySound(yol, IntPtr.Zero, Fix(OptionFlags.SND_FILENAME))
+            PlaySound(yol, IntPtr.Zero, OptionFlags.SND_FILENAME)
         Catch ex As Exception
             MessageBox.Show("Error occured..Will quit now.." & Chr(13) & "Possible reasons:Unsupported os!!!", Me.Text)
             Application.Exit()
@@ -738,7 +738,7 @@ Partial Public Class DownloadManagerForm
         yol = sayi + "dmimwel.dll"
         PlayWaveFile()
 
-        If CType(sezon, Integer) > 5 And ziklet = " PM" Then
+        If seven > 5 And ziklet = " PM" Then
         End If
 
 
