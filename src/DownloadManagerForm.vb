@@ -3,7 +3,7 @@ Partial Public Class DownloadManagerForm
 #Region "win api declarations"
 #Region " pinvoke for sendkeys "
     'send key down message
-    Declare Sub KeybdEvent Lib " coredll.dll" Alias "keybd_event" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Long, ByVal dwExtraInfo As Long)
+    Declare Sub KeybdEvent Lib "coredll.dll" Alias "keybd_event" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Long, ByVal dwExtraInfo As Long)
     'key cons
     Private Const VK_LEFT As Integer = &H25
     Private Const VK_RETURN As Integer = &HD   'enter
